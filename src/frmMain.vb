@@ -631,7 +631,7 @@ Public Class frmMain
         ReDim Pixels(0)
 
         bmpImage = New Bitmap(PixelWidth, PixelHeight, Imaging.PixelFormat.Format32bppRgb) 'Create a new image
-        bData = bmpImage.LockBits(New Rectangle(0, 0, PixelWidth, PixelHeight), Imaging.ImageLockMode.ReadOnly, bmpImage.PixelFormat) 'Gain direct access to memory
+        bData = bmpImage.LockBits(New Rectangle(0, 0, PixelWidth, PixelHeight), Imaging.ImageLockMode.WriteOnly, bmpImage.PixelFormat) 'Gain direct access to memory
 
         Try
             ReDim Pixels(bData.Stride / 4 * bData.Height) 'Create buffer for pixel-data
