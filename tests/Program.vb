@@ -9,7 +9,10 @@ Imports Fractal
 Friend Module Program
     ''' <summary>The main window, shown once; its Load runs New image.</summary>
     Function Main() As frmMain
-        If Not Fractal.My.Forms.frmMain.Visible Then Fractal.My.Forms.frmMain.Show()
+        If Not Fractal.My.Forms.frmMain.Visible Then
+            PlaceShippedFiles()
+            Fractal.My.Forms.frmMain.Show()
+        End If
         Return Fractal.My.Forms.frmMain
     End Function
 
@@ -25,19 +28,67 @@ Friend Module Program
         End Get
     End Property
 
-    ''' <summary>Runs Answer on the next dialog of that type name as soon as its modal loop shows it.</summary>
+    ''' <summary>Runs Answer on the next dialog of that type name once its modal loop shows it, within ten seconds.</summary>
     Sub OnDialog(ByVal TypeName As String, ByVal Answer As Action(Of Form))
         Dim Poll As New Timer With {.Interval = 50}
+        Dim Ticks As Integer
         AddHandler Poll.Tick, Sub()
                                   Dim Found As Form = Nothing
                                   For Each Open As Form In Application.OpenForms
                                       If Open.GetType.Name = TypeName AndAlso Open.Visible Then Found = Open
                                   Next
-                                  If Found Is Nothing Then Exit Sub
-                                  Poll.Stop()
-                                  Answer(Found)
+                                  Ticks += 1
+                                  If Found Is Nothing And Ticks < 200 Then Exit Sub
+                                  Poll.Dispose()
+                                  If Found IsNot Nothing Then Answer(Found)
                               End Sub
         Poll.Start()
+    End Sub
+
+    ''' <summary>
+    ''' The program reads Data/Filters.xml and Readme.txt beside Application.ExecutablePath, which here
+    ''' is the test host's; they are put there for the run, as they ship beside the program.
+    ''' </summary>
+    Private Sub PlaceShippedFiles()
+        Dim Placed As New List(Of String)
+        For Each Name As String In New String() {Path.Combine("Data", "Filters.xml"), "Readme.txt"}
+            Dim Target As String = Path.Combine(Application.StartupPath, Name)
+            If File.Exists(Target) Then Continue For
+            If Not Directory.Exists(Path.GetDirectoryName(Target)) Then Placed.Add(Directory.CreateDirectory(Path.GetDirectoryName(Target)).FullName)
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Target)
+            Placed.Insert(0, Target)
+        Next
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                             For Each Item As String In Placed
+                                                                 If File.Exists(Item) Then File.Delete(Item) Else Directory.Delete(Item, True)
+                                                             Next
+                                                         End Sub
+    End Sub
+
+    ''' <summary>Records the text of the next message box shown, and closes it.</summary>
+    Function Messages() As List(Of String)
+        Dim Said As New List(Of String)
+        OnDialog("MessageBoxForm", Sub(Box)
+                                       Said.Add(Box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
+                                       Box.Close()
+                                   End Sub)
+        Return Said
+    End Function
+
+    ''' <summary>Types Name into Mono's file dialog when it opens and presses Open or Save.</summary>
+    Sub OnFileDialog(ByVal Dialog As FileDialog, ByVal Name As String)
+        OnDialog("DialogForm", Sub()
+                                   Dim Flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = Name
+                                   CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
+                               End Sub)
+    End Sub
+
+    ''' <summary>A click on the value cell of the Properties window's last row, "Filters".</summary>
+    Sub ClickFilters()
+        Dim Grid As DataGridView = Properties.dataProperties
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(Grid, New Object() {New DataGridViewCellEventArgs(1, Grid.RowCount - 1)})
     End Sub
 
     ''' <summary>The pixels of the shown image.</summary>
