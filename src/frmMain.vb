@@ -694,6 +694,8 @@ Public Class frmMain
         cmdRemoveObject.ToolTipText = mnuRemoveObject.ToolTipText
         cmdNewObject.ToolTipText = mnuNewObject.ToolTipText
 
+        mnuViewStatusbar.Checked = My.Settings.ViewStatusbar
+        mnuViewToolbar.Checked = My.Settings.ViewToolbar
         StatusStrip.Visible = My.Settings.ViewStatusbar
         ToolStrip.Visible = My.Settings.ViewToolbar
 
