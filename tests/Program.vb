@@ -91,6 +91,19 @@ Friend Module Program
             .Invoke(Grid, New Object() {New DataGridViewCellEventArgs(1, Grid.RowCount - 1)})
     End Sub
 
+    ''' <summary>Raises a protected event method of a control, such as OnMouseDown, as a user's action does.</summary>
+    Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal e As EventArgs)
+        Target.GetType.GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {e})
+    End Sub
+
+    ''' <summary>The value shown in the Properties window for a field of the selected object.</summary>
+    Function Shown(ByVal Field As String) As String
+        For Each Row As DataGridViewRow In Properties.dataProperties.Rows
+            If Row.Cells(0).Value = Field Then Return Row.Cells(1).Value
+        Next
+        Return Nothing
+    End Function
+
     ''' <summary>The pixels of the shown image.</summary>
     Function ShownPixels() As Integer()
         Dim Shown As Bitmap = Image.picPreview.Image
