@@ -111,8 +111,7 @@ Public Class JobTests
     <InlineData("Name", "Mine", "Mine")>
     Public Sub PropertiesStoreTheValueParsedToTheFieldsType(ByVal Field As String, ByVal Text As String, ByVal Expected As Object)
         Main().NewImage()
-        Dim Names As List(Of String) = Main.SelectedFractal.ClassInstance.GetType.GetFields.Select(Function(Item) Item.Name).OrderBy(Function(Item) Item, StringComparer.Ordinal).ToList()
-        Properties.dataProperties.Rows(Names.IndexOf(Field)).Cells(1).Value = Text
+        ValueCell(Field).Value = Text
         Assert.Equal(Expected, Main.SelectedFractal.ClassInstance.GetType.GetField(Field).GetValue(Main.SelectedFractal.ClassInstance))
     End Sub
 
@@ -124,8 +123,7 @@ Public Class JobTests
         Main().NewImage()
         Dim Before As Object = Main.SelectedFractal.ClassInstance.GetType.GetField(Field).GetValue(Main.SelectedFractal.ClassInstance)
         Dim Said As List(Of String) = Messages()
-        Dim Names As List(Of String) = Main.SelectedFractal.ClassInstance.GetType.GetFields.Select(Function(Item) Item.Name).OrderBy(Function(Item) Item, StringComparer.Ordinal).ToList()
-        Properties.dataProperties.Rows(Names.IndexOf(Field)).Cells(1).Value = Text
+        ValueCell(Field).Value = Text
         Assert.StartsWith("Error, cannot set field", Said.Single)
         Assert.Equal(Before, Main.SelectedFractal.ClassInstance.GetType.GetField(Field).GetValue(Main.SelectedFractal.ClassInstance))
     End Sub

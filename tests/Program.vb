@@ -86,9 +86,7 @@ Friend Module Program
 
     ''' <summary>A click on the value cell of the Properties window's last row, "Filters".</summary>
     Sub ClickFilters()
-        Dim Grid As DataGridView = Properties.dataProperties
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-            .Invoke(Grid, New Object() {New DataGridViewCellEventArgs(1, Grid.RowCount - 1)})
+        Raise(Properties.dataProperties, "OnCellClick", New DataGridViewCellEventArgs(1, Properties.dataProperties.RowCount - 1))
     End Sub
 
     ''' <summary>Raises a protected event method of a control, such as OnMouseDown, as a user's action does.</summary>
@@ -96,12 +94,17 @@ Friend Module Program
         Target.GetType.GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {e})
     End Sub
 
-    ''' <summary>The value shown in the Properties window for a field of the selected object.</summary>
-    Function Shown(ByVal Field As String) As String
+    ''' <summary>The value cell of the Properties window's row for a field of the selected object.</summary>
+    Function ValueCell(ByVal Field As String) As DataGridViewCell
         For Each Row As DataGridViewRow In Properties.dataProperties.Rows
-            If Row.Cells(0).Value = Field Then Return Row.Cells(1).Value
+            If Row.Cells(0).Value = Field Then Return Row.Cells(1)
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>The value shown in the Properties window for a field of the selected object.</summary>
+    Function Shown(ByVal Field As String) As String
+        Return ValueCell(Field).Value
     End Function
 
     ''' <summary>The pixels of the shown image.</summary>
