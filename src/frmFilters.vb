@@ -46,7 +46,7 @@ Public Class frmFilters
     Public Function LoadFilters(ByVal FilePath As String) As Boolean
         Dim fs As FileStream = Nothing
         Try
-            fs = New FileStream(FilePath, FileMode.Open)
+            fs = New FileStream(FilePath, FileMode.Open, FileAccess.Read)
             ' The serializer takes its type from the list before replacement, so the file must
             ' hold a List(Of Filter).
             Dim xml As XmlSerializer = New XmlSerializer(Me.Filters.GetType)

@@ -508,9 +508,9 @@ Partial Class frmMain
         '
         'SaveImageDialog
         '
-        Me.SaveImageDialog.Filter = "Windows Bitmap (.bmp)|.bmp|Compuserve GIF (.gif)|.gif|Windows Icon (.ico)|.ico|Por" & _
-            "table Network Graphics (.png)|.png|JPEG File (.jpg)|.jpg|Tagged Image File Forma" & _
-            "t (.tiff)|.tif"
+        Me.SaveImageDialog.Filter = "Windows Bitmap (.bmp)|*.bmp|Compuserve GIF (.gif)|*.gif|Windows Icon (.ico)|*.ico|Por" & _
+            "table Network Graphics (.png)|*.png|JPEG File (.jpg)|*.jpg|Tagged Image File Forma" & _
+            "t (.tiff)|*.tif"
         '
         'frmMain
         '

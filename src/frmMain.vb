@@ -369,7 +369,8 @@ Public Class frmMain
             NumObjects = Stream.ReadInt32()
             'Read number of objects
             For i As Integer = 1 To NumObjects
-                OpenFractals = OpenFractals And CreateClass(Stream.ReadString()) 'Load each object source code
+                OpenFractals = OpenFractals AndAlso CreateClass(Stream.ReadString()) 'Load each object source code
+                If Not OpenFractals Then Exit For 'The fields of an object that did not compile cannot be read, nor any object after them
                 With Fractals.Item(Fractals.Count - 1)
                     .FilterProcess = Stream.ReadString()
                     .FilterProcessEnd = Stream.ReadString()
@@ -407,6 +408,7 @@ Public Class frmMain
             Next
         Catch ex As Exception
             OpenFractals = False
+            MessageBox.Show("Cannot open file:" & Environment.NewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Stream.Close()
         End Try
@@ -422,7 +424,7 @@ Public Class frmMain
         Dim Stream As FileStream
         If OpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
-                Stream = New FileStream(OpenFileDialog.FileName, FileMode.Open) 'Open the file
+                Stream = New FileStream(OpenFileDialog.FileName, FileMode.Open, FileAccess.Read) 'Open the file
                 ' Do house-cleaning
                 If ResetList Then
                     CloseAll()
@@ -758,7 +760,7 @@ Public Class frmMain
         Dim Stream As FileStream
         Dim Reader As StreamReader
         Try
-            Stream = New FileStream(Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Readme.txt"), FileMode.Open) 'Open the file
+            Stream = New FileStream(Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Readme.txt"), FileMode.Open, FileAccess.Read) 'Open the file
             Reader = New StreamReader(Stream)
             'Show the text in a read-only editor
             Dialog = New frmEdit(Reader.ReadToEnd())

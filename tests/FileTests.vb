@@ -39,6 +39,19 @@ Public Class FileTests
         End With
         ' GenWhenOpening draws it again: the filter is compiled in, as when it was saved.
         Assert.Equal(Saved, ShownPixels())
+
+        ' A failed edit keeps its text, and is saved so. Opening stops at that object and loads no
+        ' part of it into the one before.
+        Dim Said As List(Of String) = Messages()
+        Main.EditClass(Main.Fractals(1), "Public Sub Broken(")
+        Assert.StartsWith("Cannot compile", Said.Single)
+        Main.SaveFile()
+        Main.NewImage()
+        Said = Messages()
+        OnFileDialog(Main.OpenFileDialog, Name)
+        Main.OpenFile()
+        Assert.StartsWith("Cannot compile", Said.Single)
+        Assert.Equal("", Main.Fractals.Single.FilterProcess)
     End Sub
 
     <Fact>
@@ -134,6 +147,8 @@ Public Class FileTests
             Assert.Equal(Formats(Extension.ToLower()).Guid, Saved.RawFormat.Guid)
             Assert.Equal(Image.picPreview.Image.Size, Saved.Size)
         End Using
+        ' Mono's file dialog hangs when answered while it draws thumbnails of the images it lists.
+        File.Delete(Name)
     End Sub
 
     <Fact>

@@ -56,6 +56,19 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub FiltersLoadFromAFileThatMayOnlyBeRead()
+        Main()
+        Dim FilePath As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Data", "Filters.xml")
+        Dim Said As List(Of String) = Messages()
+        Using Reader As New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Assert.Equal(2, New frmFilters().cmdProcess.Items.Count)
+            ' Only the missing file below is reported.
+            Assert.False(New frmFilters().LoadFilters(FilePath & ".missing"))
+        End Using
+        Assert.StartsWith("Cannot load filters", Said.Single)
+    End Sub
+
+    <Fact>
     Public Sub EveryShippedFilterCompilesAtItsMark()
         Main()
         Dim Shipped As New frmFilters
