@@ -678,12 +678,17 @@ Public Class frmMain
         End With
 
         If Dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            With Dialog
-                My.Settings.Width = .txtWidth.Text
-                My.Settings.Height = .txtHeight.Text
-                My.Settings.ZoomFactor = .txtZoomFactor.Text
-                My.Settings.AutoAsk = .chkAutoAsk.Checked
-            End With
+            Try
+                With Dialog
+                    My.Settings.Width = .txtWidth.Text
+                    My.Settings.Height = .txtHeight.Text
+                    My.Settings.ZoomFactor = .txtZoomFactor.Text
+                    My.Settings.AutoAsk = .chkAutoAsk.Checked
+                End With
+            Catch ex As Exception
+                MessageBox.Show("Cannot set options:" & Environment.NewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End Try
             Return True 'Success
         End If
     End Function

@@ -178,6 +178,16 @@ Public Class JobTests
             OnDialog("frmSettings", Sub(Dialog As frmSettings) Dialog.cmdCancel.PerformClick())
             Main.toolGenerate.PerformClick()
             Assert.Same(Before, Image.picPreview.Image)
+            ' Text that is no number is refused, and nothing is drawn.
+            Dim Said As List(Of String) = Messages()
+            OnDialog("frmSettings", Sub(Dialog As frmSettings)
+                                        Dialog.txtWidth.Text = "abc"
+                                        Dialog.cmdOK.PerformClick()
+                                    End Sub)
+            Main.toolGenerate.PerformClick()
+            Assert.StartsWith("Cannot set options", Said.Single)
+            Assert.Equal(120, Fractal.My.Settings.Width)
+            Assert.Same(Before, Image.picPreview.Image)
         Finally
             Fractal.My.Settings.Width = Kept(0)
             Fractal.My.Settings.Height = Kept(1)
