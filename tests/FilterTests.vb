@@ -1,6 +1,9 @@
 Imports Fractal
 
 Public Class FilterTests
+    ''' <summary>The shipped filters, as the dialog reads them beside the program.</summary>
+    Private ReadOnly FilePath As String = Path.Combine(Application.StartupPath, "Data", "Filters.xml")
+
     Private Sub Choose(ByVal Process As Integer, ByVal Ok As Boolean)
         OnDialog("frmFilters", Sub(Dialog As frmFilters)
                                    Dialog.cmdProcess.SelectedIndex = Process
@@ -42,7 +45,6 @@ Public Class FilterTests
     <InlineData("<ArrayOfFilter><Filter>")>
     Public Sub AMissingOrBadFileLeavesTheListsEmpty(ByVal Content As String)
         Main()
-        Dim FilePath As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Data", "Filters.xml")
         Dim Kept As String = File.ReadAllText(FilePath)
         Try
             If Content Is Nothing Then File.Delete(FilePath) Else File.WriteAllText(FilePath, Content)
@@ -58,7 +60,6 @@ Public Class FilterTests
     <Fact>
     Public Sub FiltersLoadFromAFileThatMayOnlyBeRead()
         Main()
-        Dim FilePath As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Data", "Filters.xml")
         Dim Said As List(Of String) = Messages()
         Using Reader As New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
             Assert.Equal(2, New frmFilters().cmdProcess.Items.Count)
