@@ -2,9 +2,9 @@ Public Class frmImage
     Private Sub picPreview_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPreview.MouseDown
         With frmMain.SelectedFractal.ClassInstance
             ' These read the old zoom values, so they must run before the Select Case; e.g. width
-            ' 4, left -2, picture 400 wide and X 100 give a = -1.
-            Dim a As Double = (.ZoomWidth / Me.picPreview.Width * e.X) + .ZoomLeft
-            Dim b As Double = (.ZoomHeight / Me.picPreview.Height * e.Y) + .ZoomTop
+            ' 4, left -2, picture 400 wide and X 100 give rX = -1.
+            Dim rX As Double = (.ZoomWidth / Me.picPreview.Width * e.X) + .ZoomLeft
+            Dim rY As Double = (.ZoomHeight / Me.picPreview.Height * e.Y) + .ZoomTop
             Select Case e.Button
                 Case Windows.Forms.MouseButtons.Left
                     .ZoomWidth *= My.Settings.ZoomFactor
@@ -15,8 +15,8 @@ Public Class frmImage
             End Select
             ' Centres the new view on the clicked point; other buttons keep the size but still
             ' recentre.
-            .ZoomLeft = a - (.ZoomWidth / 2)
-            .ZoomTop = b - (.ZoomHeight / 2)
+            .ZoomLeft = rX - (.ZoomWidth / 2)
+            .ZoomTop = rY - (.ZoomHeight / 2)
             frmProperties.dataProperties.Refresh()
         End With
         frmMain.GenerateImage(Me, True)
