@@ -99,11 +99,11 @@ Public Class VBCode
     End Function
 
     Private Function ConvertToText(ByVal List As CompilerErrorCollection) As String
-        Dim singleList As CompilerError
+        Dim singleError As CompilerError
         Dim sBuilder As New StringBuilder
 
-        For Each singleList In List
-            sBuilder.AppendLine(singleList.ErrorNumber & " in line " & singleList.Line & ", column " & singleList.Column & ": " & singleList.ErrorText)
+        For Each singleError In List
+            sBuilder.AppendLine(singleError.ErrorNumber & " in line " & singleError.Line & ", column " & singleError.Column & ": " & singleError.ErrorText)
         Next
 
         Return sBuilder.ToString()

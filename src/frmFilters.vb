@@ -68,8 +68,8 @@ Public Class frmFilters
             ' closes this stream.
             Dim fs As New FileStream(FilePath, FileMode.Create)
             sw = New StreamWriter(fs)
-            Dim tr As New XmlSerializer(Me.Filters.GetType)
-            tr.Serialize(sw, Me.Filters)
+            Dim xml As New XmlSerializer(Me.Filters.GetType)
+            xml.Serialize(sw, Me.Filters)
         Catch ex As Exception
             MessageBox.Show("Cannot save filters: " & Environment.NewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
