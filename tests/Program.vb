@@ -4,7 +4,7 @@ Imports Fractal
 
 ''' <summary>
 ''' Reaches the program's default form instances, as its own code does, and answers the modal
-''' dialogs that the jobs open.
+''' dialogs that the program opens.
 ''' </summary>
 Friend Module Program
     ''' <summary>The main window, shown once; its Load runs New image.</summary>

@@ -1,6 +1,6 @@
 Imports Fractal
 
-Public Class JobTests
+Public Class MainWindowTests
     <Fact>
     Public Sub StartListsTheDefaultFractal()
         Main().NewImage()
