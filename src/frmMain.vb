@@ -376,7 +376,7 @@ Public Class frmMain
                     .FilterProcessEnd = Stream.ReadString()
                     .FilterSetPixel = Stream.ReadString()
                     .FilterEndPixel = Stream.ReadString()
-                    If OpenFractals Then OpenFractals = EditClass(Fractals.Item(Fractals.Count - 1), .ClassCode) 'Compile again with the filters
+                    OpenFractals = EditClass(Fractals.Item(Fractals.Count - 1), .ClassCode) 'Compile again with the filters
                     If OpenFractals Then
                         'Read all the members on a per-line basis
                         For Each Member As FieldInfo In .ClassInstance.GetType.GetFields
